@@ -186,7 +186,7 @@ Public Class V4UnicastSettingDialog
 #Region "Save process"
     Private m_SettingManager As CSnmpSettingManager
 
-    Public Property SettingManager As CSnmpSettingManager
+    Public Property SettingManager As CSnmpSettingManager Implements ISnmpSettingDialog.SettingManager
         Get
             Return Me.m_SettingManager
         End Get
