@@ -1,5 +1,3 @@
-Imports System.Net
-
 Namespace Utility
     Public Class NetworkUtility
         ''' <summary>
