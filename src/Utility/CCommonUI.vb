@@ -10,26 +10,20 @@ Namespace Utility.UIUtility
         ''' and its tooltip that key with _ToolTip. A key without a resource leaves the text as it is.
         ''' </summary>
         Public Shared Sub InitFormCommonUi(ByVal form As Form, ByVal toolTip As ToolTip)
-            Dim key As String = "UI_" & form.Name
-            Dim text As String = getResourceString(key)
-            If text IsNot Nothing Then
-                form.Text = text
-            End If
-            initControls(form.Controls, key, toolTip)
+            initControl(form, "UI_" & form.Name, toolTip)
         End Sub
 
-        Private Shared Sub initControls(ByVal controls As Control.ControlCollection, ByVal parentKey As String, ByVal toolTip As ToolTip)
-            For Each ctrl As Control In controls
-                Dim key As String = parentKey & "_" & ctrl.Name
-                Dim text As String = getResourceString(key)
-                If text IsNot Nothing Then
-                    ctrl.Text = text
-                End If
-                text = getResourceString(key & "_ToolTip")
-                If text IsNot Nothing AndAlso toolTip IsNot Nothing Then
-                    toolTip.SetToolTip(ctrl, text)
-                End If
-                initControls(ctrl.Controls, key, toolTip)
+        Private Shared Sub initControl(ByVal ctrl As Control, ByVal key As String, ByVal toolTip As ToolTip)
+            Dim text As String = getResourceString(key)
+            If text IsNot Nothing Then
+                ctrl.Text = text
+            End If
+            text = getResourceString(key & "_ToolTip")
+            If text IsNot Nothing AndAlso toolTip IsNot Nothing Then
+                toolTip.SetToolTip(ctrl, text)
+            End If
+            For Each child As Control In ctrl.Controls
+                initControl(child, key & "_" & child.Name, toolTip)
             Next
         End Sub
 
