@@ -12,6 +12,20 @@ Public Class SettingDialogTests
         End Using
     End Function
 
+    ''' <summary>
+    ''' Runs the next step once the dialog's own message loop has run again after a refused OK,
+    ''' and only if the dialog is still shown then.
+    ''' </summary>
+    Private Shared Sub WhenStillShown(dialog As Form, nextStep As Action)
+        Dim painted As PaintEventHandler = Nothing
+        painted = Sub(sender, e)
+                      RemoveHandler dialog.Paint, painted
+                      dialog.BeginInvoke(Sub() If dialog.Visible Then nextStep())
+                  End Sub
+        AddHandler dialog.Paint, painted
+        dialog.Invalidate()
+    End Sub
+
     <Fact>
     Public Sub BroadcastInputIsWrittenToTheCallersTableOnOK()
         Dim setting As Hashtable = Manager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast)
@@ -35,23 +49,25 @@ Public Class SettingDialogTests
     <Fact>
     Public Sub AnInvalidFieldKeepsTheDialogOpenAndTheTableAsItWas()
         Dim setting As Hashtable = Manager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast)
-        Dim before As Hashtable = CheckUtl.GetHashTableCopy(setting)
-        Dim afterOK As DialogResult
+        Dim ipWhileOpen As Object = "not reached"
         Dim result = ShowWith(New V4BroadcastSettingDialog(), setting, New List(Of Hashtable),
             Sub(f)
                 Dim d = DirectCast(f, V4BroadcastSettingDialog)
                 d.txtIP.Text = "192.168.1.10"
                 d.txtSubnet.Text = "255.0.255.0"
                 d.btnOK.PerformClick()
-                afterOK = d.DialogResult
-                d.btnCancel.PerformClick()
+                WhenStillShown(d,
+                    Sub()
+                        ipWhileOpen = setting("IpAddress")
+                        d.txtSubnet.Text = "255.255.0.0"
+                        d.btnOK.PerformClick()
+                    End Sub)
             End Sub,
             ModalAnswers.Box(DialogResult.OK))
 
-        Assert.Equal(DialogResult.None, afterOK)
-        Assert.Equal(DialogResult.Cancel, result)
-        Assert.Equal(before.Count, setting.Count)
-        Assert.Null(setting("IpAddress"))
+        Assert.Equal(DialogResult.OK, result)
+        Assert.Null(ipWhileOpen)
+        Assert.Equal("255.255.0.0", setting("SubnetMask"))
     End Sub
 
     <Fact>
@@ -76,19 +92,22 @@ Public Class SettingDialogTests
     <Fact>
     Public Sub UnicastEndBeforeTheStartIsRefused()
         Dim setting As Hashtable = Manager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast)
-        Dim afterOK As DialogResult
+        Dim stillShown As Boolean = False
         Dim result = ShowWith(New V4UnicastSettingDialog(), setting, New List(Of Hashtable),
             Sub(f)
                 Dim d = DirectCast(f, V4UnicastSettingDialog)
                 d.txtIP.Text = "10.1.2.5"
                 d.txtIPTo.Text = "4"
                 d.btnOK.PerformClick()
-                afterOK = d.DialogResult
-                d.btnCancel.PerformClick()
+                WhenStillShown(d,
+                    Sub()
+                        stillShown = True
+                        d.btnCancel.PerformClick()
+                    End Sub)
             End Sub,
             ModalAnswers.Box(DialogResult.OK))
 
-        Assert.Equal(DialogResult.None, afterOK)
+        Assert.True(stillShown)
         Assert.Equal(DialogResult.Cancel, result)
         Assert.Null(setting("SubnetMask"))
     End Sub
@@ -96,18 +115,18 @@ Public Class SettingDialogTests
     <Fact>
     Public Sub MulticastInputIsWrittenOnOKAndAnEmptyAddressIsRefused()
         Dim setting As Hashtable = Manager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv6Multicast)
-        Dim afterEmptyOK As DialogResult
         Dim result = ShowWith(New V6MulticastSettingDialog(), setting, New List(Of Hashtable),
             Sub(f)
                 Dim d = DirectCast(f, V6MulticastSettingDialog)
                 d.btnOK.PerformClick()
-                afterEmptyOK = d.DialogResult
-                d.txtIP.Text = "ff02::1"
-                d.btnOK.PerformClick()
+                WhenStillShown(d,
+                    Sub()
+                        d.txtIP.Text = "ff02::1"
+                        d.btnOK.PerformClick()
+                    End Sub)
             End Sub,
             ModalAnswers.Box(DialogResult.OK))
 
-        Assert.Equal(DialogResult.None, afterEmptyOK)
         Assert.Equal(DialogResult.OK, result)
         Assert.Equal("ff02::1", setting("IpAddress"))
     End Sub
@@ -118,18 +137,21 @@ Public Class SettingDialogTests
         existing("IpAddress") = "ff02::1"
         existing("ContextName") = ""
         Dim setting As Hashtable = Manager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv6Multicast)
-        Dim afterOK As DialogResult
+        Dim stillShown As Boolean = False
         Dim result = ShowWith(New V6MulticastSettingDialog(), setting, New List(Of Hashtable) From {existing},
             Sub(f)
                 Dim d = DirectCast(f, V6MulticastSettingDialog)
                 d.txtIP.Text = "ff02::1"
                 d.btnOK.PerformClick()
-                afterOK = d.DialogResult
-                d.btnCancel.PerformClick()
+                WhenStillShown(d,
+                    Sub()
+                        stillShown = True
+                        d.btnCancel.PerformClick()
+                    End Sub)
             End Sub,
             ModalAnswers.Box(DialogResult.OK))
 
-        Assert.Equal(DialogResult.None, afterOK)
+        Assert.True(stillShown)
         Assert.Equal(DialogResult.Cancel, result)
         Assert.Null(setting("IpAddress"))
     End Sub

@@ -76,7 +76,6 @@ Partial Class V4BroadcastSettingDialog
         'btnOK
         '
         resources.ApplyResources(Me.btnOK, "btnOK")
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Name = "btnOK"
         Me.ToolTip1.SetToolTip(Me.btnOK, resources.GetString("btnOK.ToolTip"))
         Me.btnOK.UseVisualStyleBackColor = True

@@ -87,13 +87,15 @@ Public Class V4BroadcastSettingDialog
 
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         If chkData() = False Then
-            ' btnOK has DialogResult OK, so the dialog would close on any click; resetting it to
-            ' None keeps the dialog open after a failed check.
+            ' btnOK has no DialogResult of its own; keeping None leaves the dialog open after a
+            ' failed check.
             Me.DialogResult = DialogResult.None
         Else
             ' Only reached after chkData succeeds, so m_Setting is written only with accepted
-            ' values. m_Setting must be set before OK is pressed.
+            ' values, and only then does OK close the dialog. m_Setting must be set before OK is
+            ' pressed.
             updateData(m_Setting)
+            Me.DialogResult = DialogResult.OK
         End If
     End Sub
 

@@ -77,7 +77,6 @@ Partial Class V4UnicastSettingDialog
         'btnOK
         '
         resources.ApplyResources(Me.btnOK, "btnOK")
-        Me.btnOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnOK.Name = "btnOK"
         Me.ToolTip1.SetToolTip(Me.btnOK, resources.GetString("btnOK.ToolTip"))
         Me.btnOK.UseVisualStyleBackColor = True

@@ -157,14 +157,15 @@ Public Class V4UnicastSettingDialog
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
         If Not chkData() Then
-            ' btnOK has DialogResult OK, so clearing it here keeps the dialog open after a failed
-            ' check.
+            ' btnOK has no DialogResult of its own, so keeping None here keeps the dialog open
+            ' after a failed check.
             DialogResult = Windows.Forms.DialogResult.None
             Exit Sub
         End If
         ' m_Setting is written only after every check passes, so a rejected entry leaves it
-        ' unchanged.
+        ' unchanged; only then does OK close the dialog.
         updateData(m_Setting)
+        DialogResult = Windows.Forms.DialogResult.OK
 
     End Sub
 

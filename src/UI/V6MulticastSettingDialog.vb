@@ -79,16 +79,16 @@ Namespace UI
         ''' <remarks></remarks>
         Private Sub btnOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnOK.Click
             If chkData() = False Then
-                ' btnOK's DialogResult is OK, so clicking it would close the dialog even on bad
-                ' input. Resetting it to None keeps the dialog open so the user can correct the
-                ' field.
+                ' btnOK has no DialogResult of its own, so keeping None leaves the dialog open so
+                ' the user can correct the field.
                 Me.DialogResult = DialogResult.None
                 Return
             End If
 
             ' The caller's Hashtable is written only after every check passes. Cancel or a failed
-            ' check leaves the setting untouched.
+            ' check leaves the setting untouched. Only then does OK close the dialog.
             updateData(Me.m_Setting)
+            Me.DialogResult = DialogResult.OK
         End Sub
 
         ''' <summary>
