@@ -49,8 +49,8 @@ Public Class CCryptoControl
             rijndaelEncrypt.Clear()
 
         Catch ex As Exception
-            '暗号化失敗時の処理
-            Return
+            '暗号化失敗時の処理: 呼び出し元へ通知する
+            Throw
         Finally
             Try
                 Array.Clear(inB, 0, inB.Length)
@@ -113,8 +113,8 @@ Public Class CCryptoControl
             rijndaelEncrypt = Nothing
 
         Catch ex As Exception
-            '暗号化失敗時の処理
-            Return
+            '暗号化失敗時の処理: 呼び出し元へ通知する
+            Throw
         Finally
             Try
                 If bin IsNot Nothing Then
@@ -181,7 +181,6 @@ Public Class CCryptoControl
         Dim fin As New FileStream(inName, FileMode.Open, FileAccess.Read)
         Dim mySymmetricAlgorim As SymmetricAlgorithm = New RijndaelManaged()
         Dim rijndaelDecrypt As CryptoStream = Nothing
-        Dim sw As StreamWriter = Nothing
 
         Try
             ' Keyバリデート
@@ -190,9 +189,8 @@ Public Class CCryptoControl
             ResizeKey(rijnIV, mySymmetricAlgorim.IV.Length)
 
             rijndaelDecrypt = New CryptoStream(fin, mySymmetricAlgorim.CreateDecryptor(rijnKey, rijnIV), CryptoStreamMode.Read)
-            sw = New StreamWriter(outStream)
-            sw.Write(New StreamReader(rijndaelDecrypt).ReadToEnd)
-            sw.Flush()
+            ' 復号したバイト列をそのまま書き込む(テキストとして再エンコードしない)
+            rijndaelDecrypt.CopyTo(outStream)
 
             rijndaelDecrypt.Close()
             rijndaelDecrypt.Clear()
@@ -200,8 +198,8 @@ Public Class CCryptoControl
 
             outStream.Position = 0
         Catch ex As Exception
-            '復号化失敗時の処理
-            Return
+            '復号化失敗時の処理: 呼び出し元へ通知する
+            Throw
         Finally
             Try
                 If mySymmetricAlgorim IsNot Nothing Then
