@@ -35,6 +35,15 @@ Public Class SearchSettingTests
     End Sub
 
     <Fact>
+    Public Sub AUnicastTableWithoutFourPartsGivesNoSettingAndTheRestIsConverted()
+        Dim result = CSnmpSearchSetting.ConvertSettingList(New List(Of Hashtable) From {
+            Setting("Ipv4Unicast", "10.0.0", "10.0.0.5"), Setting("Ipv4Broadcast", "192.168.1.10", "255.255.255.0")})
+
+        Assert.Equal(2, result.Count)
+        Assert.Equal(CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast, result(0).SearchMode)
+    End Sub
+
+    <Fact>
     Public Sub TargetAddressesFollowTheMode()
         Dim broadcast = CSnmpSearchSetting.ConvertSettingList(New List(Of Hashtable) From {Setting("Ipv4Broadcast", "172.16.5.9", "255.255.240.0")})
         Assert.Equal({"172.16.15.255"}, broadcast(0).GetTargetAddressList())

@@ -118,8 +118,9 @@ Public Class CSnmpSearchSetting
     End Function
 
     ''' <summary>
-    ''' Each table becomes two settings, or four when a unicast range is split. Every SNMPv3 setting
-    ''' comes before its non-v3 twin.
+    ''' Each table becomes two settings, or four when a unicast range is split, or none when a
+    ''' unicast address does not have four dot-separated parts. Every SNMPv3 setting comes before
+    ''' its non-v3 twin.
     ''' </summary>
     Public Shared Function ConvertSettingList(ByVal settingList As List(Of Hashtable)) As List(Of CSnmpSearchSetting)
         Dim resultList As List(Of CSnmpSearchSetting) = New List(Of CSnmpSearchSetting)()
@@ -159,6 +160,11 @@ Public Class CSnmpSearchSetting
                 resultList.Add(setSetting)
             Case CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast
                 Dim unicastAddressList As List(Of Specialized.StringCollection) = getUnicastAddressList(setting)
+                ' A table whose address or end address does not have four dot-separated parts gives
+                ' no setting, and the rest of the list is still converted.
+                If unicastAddressList Is Nothing Then
+                    Exit Select
+                End If
                 getSetting.IpAddress1 = unicastAddressList(0).Item(0)
                 getSetting.IpAddress2 = unicastAddressList(0).Item(1)
                 resultList.Add(getSetting)
