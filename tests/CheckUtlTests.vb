@@ -28,7 +28,9 @@ Public Class CheckUtlTests
     <InlineData("255.255.255.0", E.NONE)>
     <InlineData("", E.NECESSARY)>
     <InlineData("255.255.0.300", E.IP_FORMAT)>
+    <InlineData("255.255.240.0", E.NONE)>
     <InlineData("255.0.255.0", E.SUBNET_MASK)>
+    <InlineData("255.255.255.7", E.SUBNET_MASK)>
     Public Sub SubnetMask(value As String, expected As Object)
         Dim code As E
         Assert.Equal(expected = E.NONE, CheckUtl.chkSubnetMask(value, code))

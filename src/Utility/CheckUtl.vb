@@ -106,6 +106,13 @@ Friend Class CheckUtl
             Else
                 If strBuf(intCnt) = "255" Then
                     flg = True
+                ElseIf CInt(strBuf(intCnt)) <> 0 Then
+                    '右から最初の0以外のオクテットは上位ビットが連続した値のみ可。それより左は255のみ
+                    If Array.IndexOf(New Integer() {128, 192, 224, 240, 248, 252, 254}, CInt(strBuf(intCnt))) < 0 Then
+                        enmErrorCode = CheckUtl.EChkErrorCode.SUBNET_MASK
+                        Return False
+                    End If
+                    flg = True
                 End If
             End If
         Next intCnt
@@ -419,7 +426,7 @@ Friend Class CheckUtl
 
         For ii = 0 To UBound(bytValue, 1)
             If bytValue(ii) < minCode Or _
-                    (minCode < bytValue(ii) And bytValue(ii) < &H30) Or _
+                    (&H20 < bytValue(ii) And bytValue(ii) < &H30) Or _
                     (&H39 < bytValue(ii) And bytValue(ii) < &H41) Or _
                     (&H5A < bytValue(ii) And bytValue(ii) < &H61) Or _
                     &H7A < bytValue(ii) Then
