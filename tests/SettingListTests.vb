@@ -92,6 +92,18 @@ Public Class SettingListTests
     End Sub
 
     <Fact>
+    Public Sub AFailedSaveOnCloseIsShownAndNotReportedAsOK()
+        Dim missingFolder As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString(), "setting.xml")
+        Using list As New SettingList With {.SettingFileName = missingFolder}
+            list.Show()
+            Using New ModalAnswers(ModalAnswers.Box(DialogResult.OK))
+                list.Close()
+            End Using
+            Assert.NotEqual(DialogResult.OK, list.DialogResult)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EditUpdatesTheRowAndTheFile()
         WithList(Sub(list)
                      list.DeviceDataGridView.ClearSelection()

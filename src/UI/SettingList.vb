@@ -24,10 +24,12 @@ Namespace UI
         Private Sub SettingList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
             Try
                 ' Settings are saved on every close, including the title-bar close button, so
-                ' adds, edits and deletes made in this dialog are all written here.
+                ' adds, edits and deletes made in this dialog are all written here. A failed save
+                ' is shown to the user and the dialog closes without DialogResult OK.
                 m_SnmpSettingManager.Save()
                 Me.DialogResult = Windows.Forms.DialogResult.OK
             Catch ex As Exception
+                MessageUtl.Warning(Me, ex.Message)
             End Try
         End Sub
 
