@@ -23,8 +23,8 @@ Public Class FCommonProgress
     End Sub
 
     ''' <summary>
-    ''' The control box is hidden, so once Alt+F4 is swallowed only the timer or Cancel can close
-    ''' the dialog.
+    ''' The control box is hidden and KeyPreview is on, so once Alt+F4 is swallowed, whichever
+    ''' control has focus, only the timer or Cancel can close the dialog.
     ''' </summary>
     Private Sub FCommonProgress_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         If e.Alt AndAlso (e.KeyCode = Keys.F4) Then
@@ -54,6 +54,8 @@ Public Class FCommonProgress
         End If
         ' ProgressBar-Maximum value calculated by executing time by seconds time power 2
         Me.ControlBox = False
+        ' KeyPreview lets the Alt+F4 handler see the key while a child control such as Cancel has focus.
+        Me.KeyPreview = True
 
         ' The bar fills in about processing time plus 5 seconds. Each 100 ms tick adds 10, so the
         ' default of 30 gives 3500, which is reached after 350 ticks, or 35 s. The maximum is
