@@ -28,7 +28,7 @@ Public Class CCryptoControl
         rijndaelEncrypt = Nothing
         inB = New Byte(CInt(inStream.Length) - 1) {}
 
-        Dim mySymmetricAlgorim As SymmetricAlgorithm = Nothing
+        Dim mySymmetricAlgorithm As SymmetricAlgorithm = Nothing
 
         Try
             fout = New FileStream(outName, FileMode.OpenOrCreate, FileAccess.Write)
@@ -37,12 +37,12 @@ Public Class CCryptoControl
             'Read the contents of the file into the array.
             inStream.Read(inB, 0, inB.Length)
 
-            mySymmetricAlgorim = New RijndaelManaged()
+            mySymmetricAlgorithm = New RijndaelManaged()
             ' Keyバリデート
-            ResizeKey(rijnKey, mySymmetricAlgorim.Key.Length)
+            ResizeKey(rijnKey, mySymmetricAlgorithm.Key.Length)
             ' IVバリデート
-            ResizeKey(rijnIV, mySymmetricAlgorim.IV.Length)
-            rijndaelEncrypt = New CryptoStream(fout, mySymmetricAlgorim.CreateEncryptor(rijnKey, rijnIV), CryptoStreamMode.Write)
+            ResizeKey(rijnIV, mySymmetricAlgorithm.IV.Length)
+            rijndaelEncrypt = New CryptoStream(fout, mySymmetricAlgorithm.CreateEncryptor(rijnKey, rijnIV), CryptoStreamMode.Write)
             rijndaelEncrypt.Write(inB, 0, inB.Length)
 
             rijndaelEncrypt.Close()
@@ -59,12 +59,12 @@ Public Class CCryptoControl
                 inB = Nothing
             End Try
             Try
-                If mySymmetricAlgorim IsNot Nothing Then
-                    mySymmetricAlgorim.Clear()
+                If mySymmetricAlgorithm IsNot Nothing Then
+                    mySymmetricAlgorithm.Clear()
                 End If
             Catch exEnc As Exception
             Finally
-                mySymmetricAlgorim = Nothing
+                mySymmetricAlgorithm = Nothing
             End Try
             Try
                 If rijndaelEncrypt IsNot Nothing Then
@@ -91,18 +91,18 @@ Public Class CCryptoControl
         Dim rijndaelEncrypt As CryptoStream = Nothing
         Dim rijnIV As Byte() = ASCIIEncoding.ASCII.GetBytes(IV)
         Dim readLen As Integer
-        Dim mySymmetricAlgorim As SymmetricAlgorithm = Nothing
+        Dim mySymmetricAlgorithm As SymmetricAlgorithm = Nothing
 
         bin = New Byte(1023) {}
         Try
 
-            mySymmetricAlgorim = New RijndaelManaged()
+            mySymmetricAlgorithm = New RijndaelManaged()
             ' Keyバリデート
-            ResizeKey(rijnKey, mySymmetricAlgorim.Key.Length)
+            ResizeKey(rijnKey, mySymmetricAlgorithm.Key.Length)
             ' IVバリデート
-            ResizeKey(rijnIV, mySymmetricAlgorim.IV.Length)
+            ResizeKey(rijnIV, mySymmetricAlgorithm.IV.Length)
             fout = New FileStream(outName, FileMode.Create, FileAccess.Write)
-            rijndaelEncrypt = New CryptoStream(fout, mySymmetricAlgorim.CreateEncryptor(rijnKey, rijnIV), CryptoStreamMode.Write)
+            rijndaelEncrypt = New CryptoStream(fout, mySymmetricAlgorithm.CreateEncryptor(rijnKey, rijnIV), CryptoStreamMode.Write)
             readLen = inStream.Read(bin, 0, 1024)
             Do While readLen > 0
                 rijndaelEncrypt.Write(bin, 0, readLen)
@@ -125,12 +125,12 @@ Public Class CCryptoControl
                 bin = Nothing
             End Try
             Try
-                If mySymmetricAlgorim IsNot Nothing Then
-                    mySymmetricAlgorim.Clear()
+                If mySymmetricAlgorithm IsNot Nothing Then
+                    mySymmetricAlgorithm.Clear()
                 End If
             Catch ex As Exception
             Finally
-                mySymmetricAlgorim = Nothing
+                mySymmetricAlgorithm = Nothing
             End Try
             Try
                 If fout IsNot Nothing Then
@@ -179,16 +179,16 @@ Public Class CCryptoControl
     Public Shared Sub DecryptFile(ByRef outStream As MemoryStream, ByVal inName As String, ByVal rijnKey() As Byte)
         Dim rijnIV As Byte() = ASCIIEncoding.ASCII.GetBytes(IV)
         Dim fin As New FileStream(inName, FileMode.Open, FileAccess.Read)
-        Dim mySymmetricAlgorim As SymmetricAlgorithm = New RijndaelManaged()
+        Dim mySymmetricAlgorithm As SymmetricAlgorithm = New RijndaelManaged()
         Dim rijndaelDecrypt As CryptoStream = Nothing
 
         Try
             ' Keyバリデート
-            ResizeKey(rijnKey, mySymmetricAlgorim.Key.Length)
+            ResizeKey(rijnKey, mySymmetricAlgorithm.Key.Length)
             ' IVバリデート
-            ResizeKey(rijnIV, mySymmetricAlgorim.IV.Length)
+            ResizeKey(rijnIV, mySymmetricAlgorithm.IV.Length)
 
-            rijndaelDecrypt = New CryptoStream(fin, mySymmetricAlgorim.CreateDecryptor(rijnKey, rijnIV), CryptoStreamMode.Read)
+            rijndaelDecrypt = New CryptoStream(fin, mySymmetricAlgorithm.CreateDecryptor(rijnKey, rijnIV), CryptoStreamMode.Read)
             ' 復号したバイト列をそのまま書き込む(テキストとして再エンコードしない)
             rijndaelDecrypt.CopyTo(outStream)
 
@@ -202,12 +202,12 @@ Public Class CCryptoControl
             Throw
         Finally
             Try
-                If mySymmetricAlgorim IsNot Nothing Then
-                    mySymmetricAlgorim.Clear()
+                If mySymmetricAlgorithm IsNot Nothing Then
+                    mySymmetricAlgorithm.Clear()
                 End If
             Catch ex As Exception
             Finally
-                mySymmetricAlgorim = Nothing
+                mySymmetricAlgorithm = Nothing
             End Try
             Try
                 If rijndaelDecrypt IsNot Nothing Then
@@ -233,21 +233,21 @@ Public Class CCryptoControl
         Dim rijnIV As Byte() = ASCIIEncoding.ASCII.GetBytes(IV)
         Dim fin As FileStream
         Dim rijndaelDecrypt As CryptoStream
-        Dim mySymmetricAlgorim As SymmetricAlgorithm
+        Dim mySymmetricAlgorithm As SymmetricAlgorithm
 
         fin = New FileStream(inName, FileMode.Open, FileAccess.Read)
 
         'create a RijndaelManaged object with the specified key and IV.
-        mySymmetricAlgorim = New RijndaelManaged()
+        mySymmetricAlgorithm = New RijndaelManaged()
 
         Try
             ' Keyバリデート
-            ResizeKey(rijnKey, mySymmetricAlgorim.Key.Length)
+            ResizeKey(rijnKey, mySymmetricAlgorithm.Key.Length)
             ' IVバリデート
-            ResizeKey(rijnIV, mySymmetricAlgorim.IV.Length)
+            ResizeKey(rijnIV, mySymmetricAlgorithm.IV.Length)
 
             'create a RijndaelManaged decrytor to perform the stream transform.
-            rijndaelDecrypt = New CryptoStream(fin, mySymmetricAlgorim.CreateDecryptor(rijnKey, rijnIV), CryptoStreamMode.Read)
+            rijndaelDecrypt = New CryptoStream(fin, mySymmetricAlgorithm.CreateDecryptor(rijnKey, rijnIV), CryptoStreamMode.Read)
 
             Return rijndaelDecrypt
         Catch ex As Exception
