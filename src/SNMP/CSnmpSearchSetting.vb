@@ -18,7 +18,7 @@ Public Class CSnmpSearchSetting
     ''' <summary>
     ''' 161 is the standard SNMP agent port.
     ''' </summary>
-    Private m_Port As Integer = Convert.ToInt32("161")
+    Private m_Port As Integer = 161
     Private m_SearchMode As CSnmpSettingManager.SearchModeEnum
 
     Public Sub New(ByVal _SearchMode As CSnmpSettingManager.SearchModeEnum)
@@ -84,17 +84,15 @@ Public Class CSnmpSearchSetting
     Private Function getUnicastAddressList() As String()
         'Start increment from the last byte of startIp, use it as sequence number, 
         'then combine it with the first three bytes of Start Ip,used to detect all ip from startIP to endIp
-        Dim orgIp As String = Me.IpAddress1
-        Dim orgMask As String = Me.IpAddress2
-        Dim IpSplitList As String() = orgIp.Split(CChar("."))
-        Dim IpSplitMaskList As String() = orgMask.Split(CChar("."))
+        Dim IpSplitList As String() = Me.IpAddress1.Split("."c)
+        Dim EndIpSplitList As String() = Me.IpAddress2.Split("."c)
         Dim detectStartIp As Integer = Convert.ToInt32(IpSplitList(3))
-        Dim detectDndIp As Integer = Convert.ToInt32(IpSplitMaskList(3))
+        Dim detectEndIp As Integer = Convert.ToInt32(EndIpSplitList(3))
         ' The upper bound is end minus start, so there is one slot for each address, both ends
         ' included.
-        Dim detectIpList As String() = New String(detectDndIp - detectStartIp) {}
+        Dim detectIpList As String() = New String(detectEndIp - detectStartIp) {}
         Dim index As Integer = 0
-        For start As Integer = detectStartIp To detectDndIp
+        For start As Integer = detectStartIp To detectEndIp
             IpSplitList(3) = start.ToString()
             detectIpList(index) = String.Join(".", IpSplitList)
             index = index + 1
@@ -135,29 +133,29 @@ Public Class CSnmpSearchSetting
 
     Private Shared Function createSetting(ByVal setting As Hashtable) As List(Of CSnmpSearchSetting)
         Dim resultList As List(Of CSnmpSearchSetting) = New List(Of CSnmpSearchSetting)()
-        ' The same table feeds both settings: setSetting queries by community name, and getSetting
-        ' queries as an SNMPv3 user.
-        Dim setSetting As CSnmpSearchSetting = New CSnmpSearchSetting(setting)
-        setSetting.IsSnmpV3 = False
-        setSetting.CommunityName = Convert.ToString(setting("CommunityName"))
-        setSetting.Port = Convert.ToInt32(setting("Port"))
+        ' The same table feeds both settings: one queries by community name, the other as an
+        ' SNMPv3 user.
+        Dim communitySetting As CSnmpSearchSetting = New CSnmpSearchSetting(setting)
+        communitySetting.IsSnmpV3 = False
+        communitySetting.CommunityName = Convert.ToString(setting("CommunityName"))
+        communitySetting.Port = Convert.ToInt32(setting("Port"))
 
-        Dim getSetting As CSnmpSearchSetting = New CSnmpSearchSetting(setting)
-        getSetting.IsSnmpV3 = True
-        getSetting.DiscoveryUserName = Convert.ToString(setting("DiscoveryUserName"))
-        getSetting.CommunityName = Convert.ToString(setting("CommunityName"))
-        getSetting.ContextName = Convert.ToString(setting("ContextName"))
-        getSetting.Port = Convert.ToInt32(setting("Port"))
+        Dim snmpV3Setting As CSnmpSearchSetting = New CSnmpSearchSetting(setting)
+        snmpV3Setting.IsSnmpV3 = True
+        snmpV3Setting.DiscoveryUserName = Convert.ToString(setting("DiscoveryUserName"))
+        snmpV3Setting.CommunityName = Convert.ToString(setting("CommunityName"))
+        snmpV3Setting.ContextName = Convert.ToString(setting("ContextName"))
+        snmpV3Setting.Port = Convert.ToInt32(setting("Port"))
 
         Dim mode As CSnmpSettingManager.SearchModeEnum = getMode(setting)
         Select Case mode
             Case CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast
-                getSetting.IpAddress1 = Convert.ToString(setting("IpAddress"))
-                getSetting.IpAddress2 = Convert.ToString(setting("SubnetMask"))
-                resultList.Add(getSetting)
-                setSetting.IpAddress1 = Convert.ToString(setting("IpAddress"))
-                setSetting.IpAddress2 = Convert.ToString(setting("SubnetMask"))
-                resultList.Add(setSetting)
+                snmpV3Setting.IpAddress1 = Convert.ToString(setting("IpAddress"))
+                snmpV3Setting.IpAddress2 = Convert.ToString(setting("SubnetMask"))
+                resultList.Add(snmpV3Setting)
+                communitySetting.IpAddress1 = Convert.ToString(setting("IpAddress"))
+                communitySetting.IpAddress2 = Convert.ToString(setting("SubnetMask"))
+                resultList.Add(communitySetting)
             Case CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast
                 Dim unicastAddressList As List(Of Specialized.StringCollection) = getUnicastAddressList(setting)
                 ' A table whose address or end address does not have four dot-separated parts gives
@@ -165,70 +163,68 @@ Public Class CSnmpSearchSetting
                 If unicastAddressList Is Nothing Then
                     Exit Select
                 End If
-                getSetting.IpAddress1 = unicastAddressList(0).Item(0)
-                getSetting.IpAddress2 = unicastAddressList(0).Item(1)
-                resultList.Add(getSetting)
-                setSetting.IpAddress1 = unicastAddressList(0).Item(0)
-                setSetting.IpAddress2 = unicastAddressList(0).Item(1)
-                resultList.Add(setSetting)
+                snmpV3Setting.IpAddress1 = unicastAddressList(0).Item(0)
+                snmpV3Setting.IpAddress2 = unicastAddressList(0).Item(1)
+                resultList.Add(snmpV3Setting)
+                communitySetting.IpAddress1 = unicastAddressList(0).Item(0)
+                communitySetting.IpAddress2 = unicastAddressList(0).Item(1)
+                resultList.Add(communitySetting)
 
                 ' The second half of a split range is appended after both settings for the first
                 ' half.
                 If unicastAddressList.Count > 1 Then
-                    Dim copySetSetting As CSnmpSearchSetting = setSetting.Copy()
-                    Dim copyGetSetting As CSnmpSearchSetting = getSetting.Copy()
-                    copyGetSetting.IpAddress1 = unicastAddressList(1).Item(0)
-                    copyGetSetting.IpAddress2 = unicastAddressList(1).Item(1)
-                    resultList.Add(copyGetSetting)
-                    copySetSetting.IpAddress1 = unicastAddressList(1).Item(0)
-                    copySetSetting.IpAddress2 = unicastAddressList(1).Item(1)
-                    resultList.Add(copySetSetting)
+                    Dim copyCommunitySetting As CSnmpSearchSetting = communitySetting.Copy()
+                    Dim copySnmpV3Setting As CSnmpSearchSetting = snmpV3Setting.Copy()
+                    copySnmpV3Setting.IpAddress1 = unicastAddressList(1).Item(0)
+                    copySnmpV3Setting.IpAddress2 = unicastAddressList(1).Item(1)
+                    resultList.Add(copySnmpV3Setting)
+                    copyCommunitySetting.IpAddress1 = unicastAddressList(1).Item(0)
+                    copyCommunitySetting.IpAddress2 = unicastAddressList(1).Item(1)
+                    resultList.Add(copyCommunitySetting)
                 End If
 
             Case CSnmpSettingManager.SearchModeEnum.Ipv6Multicast
                 ' Only the address is set, so IpAddress2 stays Nothing for IPv6.
-                getSetting.m_IpAddress1 = Convert.ToString(setting("IpAddress"))
-                resultList.Add(getSetting)
-                setSetting.m_IpAddress1 = Convert.ToString(setting("IpAddress"))
-                resultList.Add(setSetting)
+                snmpV3Setting.m_IpAddress1 = Convert.ToString(setting("IpAddress"))
+                resultList.Add(snmpV3Setting)
+                communitySetting.m_IpAddress1 = Convert.ToString(setting("IpAddress"))
+                resultList.Add(communitySetting)
 
         End Select
         Return resultList
     End Function
     Private Shared Function getUnicastAddressList(ByVal setting As Hashtable) As List(Of Specialized.StringCollection)
         Dim ipSetting As String = Convert.ToString(setting("IpAddress"))
-        Dim maskSetting As String = Convert.ToString(setting("SubnetMask"))
-        Dim IpSplitList As String() = ipSetting.Split(CChar("."))
-        Dim IpSplitMaskList As String() = maskSetting.Split(CChar("."))
+        Dim endIpSetting As String = Convert.ToString(setting("SubnetMask"))
+        Dim IpSplitList As String() = ipSetting.Split("."c)
+        Dim EndIpSplitList As String() = endIpSetting.Split("."c)
         ' Returns Nothing unless both strings have exactly four dot-separated parts.
-        If IpSplitList.Length <> 4 OrElse IpSplitMaskList.Length <> 4 Then
+        If IpSplitList.Length <> 4 OrElse EndIpSplitList.Length <> 4 Then
             Return Nothing
         End If
         Dim result As List(Of Specialized.StringCollection) = New List(Of Specialized.StringCollection)()
         Dim one As Specialized.StringCollection
         Dim detectStartIp As Integer = Convert.ToInt32(IpSplitList(3))
-        Dim detectDndIp As Integer = Convert.ToInt32(IpSplitMaskList(3))
+        Dim detectEndIp As Integer = Convert.ToInt32(EndIpSplitList(3))
         ' A difference of 149 means 150 addresses, which is still one part.
-        If detectDndIp - detectStartIp < UNICAST_MAX_COUNT Then
+        If detectEndIp - detectStartIp < UNICAST_MAX_COUNT Then
             one = New Specialized.StringCollection()
             one.Add(ipSetting)
-            one.Add(maskSetting)
+            one.Add(endIpSetting)
             result.Add(one)
         Else
-            Dim orgIp As String = ipSetting
-            Dim orgMask As String = maskSetting
             Dim middleIp As Integer = detectStartIp + UNICAST_MAX_COUNT - 1
             IpSplitList(3) = middleIp.ToString()
             Dim middleIpString As String = String.Join(".", IpSplitList)
             IpSplitList(3) = (middleIp + 1).ToString()
             Dim secondIpString As String = String.Join(".", IpSplitList)
             one = New Specialized.StringCollection()
-            one.Add(orgIp)
+            one.Add(ipSetting)
             one.Add(middleIpString)
             result.Add(one)
             one = New Specialized.StringCollection()
             one.Add(secondIpString)
-            one.Add(orgMask)
+            one.Add(endIpSetting)
             result.Add(one)
 
         End If
