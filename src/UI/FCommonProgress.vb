@@ -9,7 +9,7 @@ Namespace UI
 Public Class FCommonProgress
     Dim startDelegate As EventDelegate
     Dim myThread As Threading.Thread
-    Private Const TIMER_INTERVAL As Integer = &H64
+    Private Const TIMER_INTERVAL As Integer = 100
     Private Const PROGRESS_VALUE As Integer = 10
     Private myTaskEnd As Boolean = False
 
