@@ -97,7 +97,7 @@ Namespace UI
         ''' <param name="sender">the sender object</param>
         ''' <param name="e">the event args</param>
         ''' <remarks></remarks>
-        Private Sub V4UnicastSettingDialog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+        Private Sub V6MulticastSettingDialog_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
             UIUtility.CCommonUI.InitFormCommonUi(Me, ToolTip1)
             UIUtility.CCommonUI.InitLabel(New Control() {Me.lblIP, Me.lblPort, Me.lblCommunity, Me.lblDiscovery, Me.lblContextName}, _
                                           New Control() {Me.lblIP, Me.lblPort})
