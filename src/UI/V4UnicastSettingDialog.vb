@@ -47,19 +47,17 @@ Public Class V4UnicastSettingDialog
     ''' </summary>
     Private Sub txtIP_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtIP.TextChanged
         Dim strArrTmp As String()
-        Dim TmpIP As String
-        Dim TmpSuv As String
+        Dim TmpHead As String
 
         '分割できればコピー
-        TmpIP = Me.txtIP.Text
-        strArrTmp = TmpIP.Split(".")
+        strArrTmp = Me.txtIP.Text.Split(".")
         If strArrTmp.Length > 2 Then
             ReDim Preserve strArrTmp(2)
         End If
-        TmpSuv = String.Join(".", strArrTmp)
+        TmpHead = String.Join(".", strArrTmp)
 
         '文字数以下なのでそのまま書き換え
-        txtIPToHead.Text = TmpSuv
+        txtIPToHead.Text = TmpHead
 
     End Sub
 
@@ -206,7 +204,7 @@ Public Class V4UnicastSettingDialog
         Dim intTo As Integer
 
         Dim TmpValue As String()
-        Dim result_GetHash As Hashtable
+        Dim newSetting As Hashtable
 
         Dim rs = chkIPAddress(txtIP.Text, errCode)
         If Not rs Then
@@ -305,10 +303,10 @@ Public Class V4UnicastSettingDialog
 
         ' 内容チェック
         ' 設定対象
-        result_GetHash = Me.m_SettingManager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast)
-        UpdateData(result_GetHash)
+        newSetting = Me.m_SettingManager.CreateInstance(CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast)
+        UpdateData(newSetting)
 
-        If CheckUtl.IsDuplicateSnmpSetting(result_GetHash, Me.m_SettingList) = True Then
+        If CheckUtl.IsDuplicateSnmpSetting(newSetting, Me.m_SettingList) = True Then
             MessageUtl.Warning(Me, My.Resources.ERROR_DUPLICATE)
             Return False
         End If
