@@ -1,4 +1,3 @@
-Imports System.Security.Permissions
 Imports System.Text
 Imports System.Text.RegularExpressions
 Imports System.Collections.Generic
@@ -446,9 +445,9 @@ Friend Class CheckUtl
         Dim found As Boolean
 
         Select Case GetMode(target)
-            Case DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.DataModel.CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast, DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.DataModel.CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast
+            Case CSnmpSettingManager.SearchModeEnum.Ipv4Broadcast, CSnmpSettingManager.SearchModeEnum.Ipv4Unitcast
                 itemList = New String() {"CommunityName", "DiscoveryUserName", "ContextName", "Port", "IpAddress", "SubnetMask", "Mode"}
-            Case DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.DataModel.CSnmpSettingManager.SearchModeEnum.Ipv6Multicast
+            Case CSnmpSettingManager.SearchModeEnum.Ipv6Multicast
                 itemList = New String() {"CommunityName", "DiscoveryUserName", "ContextName", "Port", "IpAddress", "Mode"}
             Case Else
                 itemList = New String() {}
@@ -472,7 +471,7 @@ Friend Class CheckUtl
     End Function
 #End Region
 
-    Public Shared Function GetMode(ByVal setting As Hashtable) As DRADEVIO.bt.psda.Core.Library.DeviceDiscoveryLib.DataModel.CSnmpSettingManager.SearchModeEnum
+    Public Shared Function GetMode(ByVal setting As Hashtable) As CSnmpSettingManager.SearchModeEnum
         Dim modeString As String
         modeString = Convert.ToString(setting("Mode"))
         Select Case modeString
